@@ -702,7 +702,7 @@ Namespace ASP
             panel.TemplateControl = Me
             panel.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control7))
             panel.ID = "UpdatePanel1"
-            CType(panel, IAttributeAccessor).SetAttribute("style", "width: 100%;")
+            TryCast(CObj(panel), IAttributeAccessor)?.SetAttribute("style", "width: 100%;")
             __BuildControl__control31(panel.Triggers)
             Return panel
         End Function
