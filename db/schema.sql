@@ -15,5 +15,14 @@ CREATE TABLE IF NOT EXISTS emr_spectacle (
     eec_billremark varchar(100),
     eec_deliveredremark varchar(100),
     eec_billuscode varchar(20),
-    eec_delivereduscode varchar(20)
+    eec_delivereduscode varchar(20),
+    -- the spectacle prescription written at the examination: sphere, cylinder, axis and near addition of each eye
+    re_sph numeric(5,2),
+    re_cyl numeric(5,2),
+    re_axis integer,
+    re_add numeric(5,2),
+    le_sph numeric(5,2),
+    le_cyl numeric(5,2),
+    le_axis integer,
+    le_add numeric(5,2)
 );

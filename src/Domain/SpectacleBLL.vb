@@ -51,6 +51,20 @@ Namespace Cylaza.Mediware.CAS.Domain
             Return True
         End Function
 
+        ' The spectacle prescription written at one examination, with its patient, doctor and date.
+        Public Function GetSpectaclePrescription(ByVal eyeCode As Integer) As DataTable
+            Dim dt As New DataTable
+            Using conn As New NpgsqlConnection(connectionString)
+                Using cmd As New NpgsqlCommand("SELECT pt_no, pt_name, doc_name, eye_date, re_sph, re_cyl, re_axis, re_add, le_sph, le_cyl, le_axis, le_add FROM emr_spectacle WHERE eye_code = @eye_code", conn)
+                    cmd.Parameters.AddWithValue("eye_code", eyeCode)
+                    Using adapter As New NpgsqlDataAdapter(cmd)
+                        adapter.Fill(dt)
+                    End Using
+                End Using
+            End Using
+            Return dt
+        End Function
+
     End Class
 
 End Namespace
