@@ -20,7 +20,7 @@ service postgresql start
 as_postgres() { runuser -u postgres -- psql -qtAc "$1"; }
 [ "$(as_postgres "SELECT 1 FROM pg_roles WHERE rolname = 'emr'")" = 1 ] || as_postgres "CREATE ROLE emr LOGIN PASSWORD 'emr'"
 [ "$(as_postgres "SELECT 1 FROM pg_database WHERE datname = 'emr'")" = 1 ] || as_postgres "CREATE DATABASE emr OWNER emr"
-PGPASSWORD=emr psql -h 127.0.0.1 -U emr -d emr -q -f db/schema.sql
+PGPASSWORD=emr PGOPTIONS=--client-min-messages=warning psql -h 127.0.0.1 -U emr -d emr -q -f db/schema.sql
 
 pkill -f fastcgi-mono-server4 || true
 nginx -p "$root/" -c conf/nginx.conf -s quit 2>/dev/null || true

@@ -10,20 +10,14 @@ Namespace Cylaza.Mediware.CAS.Domain
             If outstandingOrder = "Y" Then statuses.Add("P")
             If billed = "Y" Then statuses.Add("B")
             If delivered = "Y" Then statuses.Add("D")
-            Dim dt As New DataTable
-            Using conn As New NpgsqlConnection(connectionString)
-                Using cmd As New NpgsqlCommand("SELECT eye_code AS ""EYE_CODE"", eye_date AS ""EYE_DATE"", doc_name, do_code, pt_no, pt_name AS ""ptName"", pt_sex AS ""ptSex"", pt_age AS ""ptAge"", vsc_slno, opn_key, eec_status AS ""EEC_STATUS"", eec_billremark AS ""EEC_BILLREMARK"", eec_deliveredremark AS ""EEC_DELIVEREDREMARK"", eec_billuscode, eec_delivereduscode FROM emr_spectacle" &
-                                               " WHERE ho_code = @hoCode AND eye_date >= @fromDate AND eye_date < @toDate AND (cardinality(@statuses) = 0 OR eec_status = ANY(@statuses)) ORDER BY eye_date, eye_code", conn)
-                    cmd.Parameters.AddWithValue("hoCode", If(hoCode, ""))
-                    cmd.Parameters.AddWithValue("fromDate", fromDate.Date)
-                    cmd.Parameters.AddWithValue("toDate", toDate.Date.AddDays(1))
-                    cmd.Parameters.AddWithValue("statuses", statuses.ToArray())
-                    Using adapter As New NpgsqlDataAdapter(cmd)
-                        adapter.Fill(dt)
-                    End Using
-                End Using
+            Using cmd As New NpgsqlCommand("SELECT eye_code AS ""EYE_CODE"", eye_date AS ""EYE_DATE"", doc_name, do_code, pt_no, pt_name AS ""ptName"", pt_sex AS ""ptSex"", pt_age AS ""ptAge"", vsc_slno, opn_key, eec_status AS ""EEC_STATUS"", eec_billremark AS ""EEC_BILLREMARK"", eec_deliveredremark AS ""EEC_DELIVEREDREMARK"", eec_billuscode, eec_delivereduscode FROM emr_spectacle" &
+                                           " WHERE ho_code = @hoCode AND eye_date >= @fromDate AND eye_date < @toDate AND (cardinality(@statuses) = 0 OR eec_status = ANY(@statuses)) ORDER BY eye_date, eye_code")
+                cmd.Parameters.AddWithValue("hoCode", If(hoCode, ""))
+                cmd.Parameters.AddWithValue("fromDate", fromDate.Date)
+                cmd.Parameters.AddWithValue("toDate", toDate.Date.AddDays(1))
+                cmd.Parameters.AddWithValue("statuses", statuses.ToArray())
+                Return Fill(cmd)
             End Using
-            Return dt
         End Function
 
         ' Stores each row's status (P when none is given), remarks and user codes in one transaction.
@@ -53,13 +47,18 @@ Namespace Cylaza.Mediware.CAS.Domain
 
         ' The spectacle prescription written at one examination, with its patient, doctor and date.
         Public Function GetSpectaclePrescription(ByVal eyeCode As Integer) As DataTable
+            Using cmd As New NpgsqlCommand("SELECT pt_no, pt_name, doc_name, eye_date, re_sph, re_cyl, re_axis, re_add, le_sph, le_cyl, le_axis, le_add FROM emr_spectacle WHERE eye_code = @eye_code")
+                cmd.Parameters.AddWithValue("eye_code", eyeCode)
+                Return Fill(cmd)
+            End Using
+        End Function
+
+        Private Function Fill(ByVal cmd As NpgsqlCommand) As DataTable
             Dim dt As New DataTable
             Using conn As New NpgsqlConnection(connectionString)
-                Using cmd As New NpgsqlCommand("SELECT pt_no, pt_name, doc_name, eye_date, re_sph, re_cyl, re_axis, re_add, le_sph, le_cyl, le_axis, le_add FROM emr_spectacle WHERE eye_code = @eye_code", conn)
-                    cmd.Parameters.AddWithValue("eye_code", eyeCode)
-                    Using adapter As New NpgsqlDataAdapter(cmd)
-                        adapter.Fill(dt)
-                    End Using
+                cmd.Connection = conn
+                Using adapter As New NpgsqlDataAdapter(cmd)
+                    adapter.Fill(dt)
                 End Using
             End Using
             Return dt
