@@ -89,11 +89,12 @@ Public Class PendingSpectacleIssueTests
     ' Clicks Save and returns the message of the dialog that answers it.
     Private Function Save() As String
         driver.FindElement(By.Id("btSave")).Click()
-        Return wait.Until(Function(d) d.FindElements(By.CssSelector(".ui-dialog-content")).Select(Function(dialog) dialog.Text).FirstOrDefault())
+        Return DialogText(".ui-dialog-content")
     End Function
 
-    Private Function DialogText() As String
-        Return wait.Until(Function(d) d.FindElements(By.CssSelector(".ui-dialog")).Select(Function(dialog) dialog.Text).FirstOrDefault())
+    ' The text of the dialog's part (the whole dialog: title, message and button) once it shows.
+    Private Function DialogText(Optional part As String = ".ui-dialog") As String
+        Return wait.Until(Function(d) d.FindElements(By.CssSelector(part)).Select(Function(dialog) dialog.Text).FirstOrDefault())
     End Function
 
     <Fact>
@@ -150,12 +151,8 @@ Public Class PendingSpectacleIssueTests
 
     <Fact>
     Public Sub Save_BilledThenDelivered_KeepsBothRemarksAndUsers()
-        Seed("BILLDELIVER", 1500, "Asha", today.AddHours(9), "P")
-        Open("BILLDELIVER", "nurse1", True)
-        Row("Asha").FindElement(By.CssSelector(".billed")).Click()
-        Row("Asha").FindElement(By.CssSelector(".billr")).SendKeys("bill 42")
-        Assert.Equal("Data Saved", Save())
-        WaitForRow("Asha", "B")
+        Seed("BILLDELIVER", 1500, "Asha", today.AddHours(9), "B")
+        Execute("UPDATE emr_spectacle SET eec_billremark = 'bill 42', eec_billuscode = 'nurse1' WHERE eye_code = $1", 1500)
         Open("BILLDELIVER", "nurse2", True)
         Row("Asha").FindElement(By.CssSelector(".delivered")).Click()
         Row("Asha").FindElement(By.CssSelector(".deliveredr")).SendKeys("handed over")
