@@ -71,6 +71,7 @@ Public Class EMR_PendingSpectacleIssue
 
         Catch ex As Exception
             gen.AddToLogFile("Method : " & System.Reflection.MethodInfo.GetCurrentMethod.Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            RunScript("ShowError('Error','Data not loaded');")
         End Try
 
     End Sub
@@ -145,6 +146,8 @@ Public Class EMR_PendingSpectacleIssue
 
         Catch ex As Exception
             gen.AddToLogFile("Method : " & System.Reflection.MethodInfo.GetCurrentMethod.Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            RunScript("ShowError('Error','Data not saved');")
+            RunScript("$('.btnsav').removeAttr('disabled');")
             Return False
         End Try
     End Function

@@ -181,6 +181,21 @@ Public Class PendingSpectacleIssueTests
     End Sub
 
     <Fact>
+    Public Sub Save_RefusedByTheDatabaseSaysSoAndLetsTheUserSaveAgain()
+        Seed("REFUSED", 1900, "Asha", today.AddHours(9), "P")
+        Execute("ALTER TABLE emr_spectacle DROP CONSTRAINT IF EXISTS refused_in_test, ADD CONSTRAINT refused_in_test CHECK (ho_code <> 'REFUSED' OR eec_status = 'P')")
+        Try
+            Open("REFUSED", pickAll:=True)
+            Row("Asha").FindElement(By.CssSelector(".billed")).Click()
+            Assert.Equal("Data not saved", Save())
+            wait.Until(Function(d) d.FindElement(By.Id("btSave")).Enabled)
+        Finally
+            Execute("ALTER TABLE emr_spectacle DROP CONSTRAINT refused_in_test")
+        End Try
+        Assert.Equal("P||||", Stored(1900))
+    End Sub
+
+    <Fact>
     Public Sub Open_WithoutUserCodeEndsTheSession()
         driver.Navigate().GoToUrl(Site & "PendingSpectacleIssue.aspx?HoCode=OPEN")
         Assert.Equal("Session expired", driver.FindElement(By.TagName("body")).Text)

@@ -35,6 +35,7 @@ Public Class SpectaclePrescription
             End If
         Catch ex As Exception
             gen.AddToLogFile("Method : " & System.Reflection.MethodInfo.GetCurrentMethod.Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            html.Append("<p>Prescription not loaded.</p>" & vbCrLf)
         End Try
         html.Append("</body></html>")
         context.Response.ContentType = "text/html"
