@@ -85,7 +85,7 @@ Public Class EMR_PendingSpectacleIssue
     End Sub
 
     Public Function SaveStatus() As Boolean
-        Dim bars As New List(Of SpectacleDto)
+        Dim spectacles As New List(Of SpectacleDto)
         Dim BL As New SpectacleBLL
         Dim gen As New GenFunction
         Try
@@ -128,12 +128,12 @@ Public Class EMR_PendingSpectacleIssue
                     Obj.billuscode = CType(Rptrpatientlist.Items(counter).FindControl("hdnbuscode"), HtmlControls.HtmlInputHidden).Value.Trim()
                     Obj.delivereduscode = CType(Rptrpatientlist.Items(counter).FindControl("hdnduscode"), HtmlControls.HtmlInputHidden).Value.Trim()
                     Obj.eye_code = CInt(CType(Rptrpatientlist.Items(counter).FindControl("hdneyecode"), HtmlControls.HtmlInputHidden).Value.Trim())
-                    bars.Add(Obj)
+                    spectacles.Add(Obj)
                 End If
             Next
 
-            If bars.Count <> 0 Then
-                If BL.SaveStatus(bars) Then
+            If spectacles.Count <> 0 Then
+                If BL.SaveStatus(spectacles) Then
                     RunScript("ShowSuccess('Error','Data Saved');")
                     RunScript("$('#btnShow').click();setdatepicker();")
                 End If
