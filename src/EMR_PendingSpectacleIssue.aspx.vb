@@ -93,8 +93,8 @@ Public Class EMR_PendingSpectacleIssue
             Dim Obj As SpectacleDto
             For counter = 0 To Rptrpatientlist.Items.Count - 1
                 Obj = New SpectacleDto
-                Dim Chkbilled As New HtmlControls.HtmlInputCheckBox
-                Dim Chkdelivered As New HtmlControls.HtmlInputCheckBox
+                Dim Chkbilled As HtmlControls.HtmlInputCheckBox
+                Dim Chkdelivered As HtmlControls.HtmlInputCheckBox
                 Dim billremark As String = ""
                 Dim deliveredremark As String = ""
                 Dim sts As String = ""
