@@ -22,7 +22,7 @@ Public Class EMR_PendingSpectacleIssue
     Private Sub Load_EmrRequest()
         Dim gen As New GenFunction
         Dim SBO As New SpectacleBLL
-        Dim dt As New DataTable
+        Dim dt As DataTable
         Dim billed As String = "N"
         Dim delivered As String = "N"
         Dim outstandingorder As String = "N"
